@@ -4,12 +4,12 @@ Public Class activateForm
     Inherits Form
 
 
-    Private CurrentLanguage As String
+    Private CurrentLanguage As String = Lang.Language
     Private oldPlaceholder As String
     Private baseColor As Color = Color.FromArgb(10, 15, 25)
     Public Sub ZmienJezykUI()
 
-        btncheck.Text = Lang.T("")
+        btncheck.Text = Lang.T("btncheck")
         btncode.Text = Lang.T("btncode")
         lblactivate.Text = Lang.T("lblactivate")
         lblformat.Text = Lang.T("lblformat")
@@ -116,6 +116,7 @@ Public Class activateForm
         ' placeholder
         AddHandler activebox.Enter, AddressOf PlaceholderEnter
         AddHandler activebox.Leave, AddressOf PlaceholderLeave
+        ZmienJezykUI()
     End Sub
     Private Sub activebox_TextChanged(sender As Object, e As EventArgs) Handles activebox.TextChanged
 
@@ -145,7 +146,7 @@ Public Class activateForm
             Return
         End If
 
-        Dim url As String = "https://activation-host.example" & Uri.EscapeDataString(inputCode)
+        Dim url As String = Configuration.ConfigurationManager.AppSettings("ActivationServer") & Uri.EscapeDataString(inputCode)
 
         Using httpClient As New HttpClient()
             Try
