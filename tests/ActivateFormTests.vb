@@ -31,7 +31,7 @@ Public Class ActivateFormTests
         Using listener As New HttpListener()
             listener.Prefixes.Add(server)
             listener.Start()
-            Dim answering = listener.GetContextAsync().ContinueWith(
+            listener.GetContextAsync().ContinueWith(
                 Sub(t)
                     requested = t.Result.Request.HttpMethod & " " & t.Result.Request.RawUrl
                     Dim bytes = Encoding.UTF8.GetBytes(body)
@@ -83,8 +83,7 @@ Public Class ActivateFormTests
 
     <Fact>
     Public Sub CheckReportsAnHttpErrorStatus()
-        Dim asked As String = Nothing
-        Dim shown = Check("AAAA-BBBB-CCCC", 500, "", asked)
+        Dim shown = Check("AAAA-BBBB-CCCC", 500, "", Nothing)
         Assert.Equal({"Connection Error|Failed to connect to the server. Please try again later."}, shown)
     End Sub
 

@@ -89,7 +89,6 @@ Public Class SettingsFormTests
         Dim hadSaros = Directory.Exists(saros)
         Dim record = Boxes.RecordExplorer()
         Try
-            If Not hadSaros Then Assert.False(Directory.Exists(saros))
             Assert.Empty(Boxes.Click(form.savefolder))
             Assert.True(Directory.Exists(saros))
             Assert.Equal(saros, Boxes.Opened(record))
