@@ -20,7 +20,6 @@ Public Class SettingsForm
         Me.FormBorderStyle = FormBorderStyle.None
         Me.BackgroundImage = My.Resources.panelsettings
         Dim topBarColor As Color = Color.FromArgb(10, 15, 25)
-        Dim gradientEndColor As Color = Color.FromArgb(20, 25, 35)
 
         iconapp.Image = My.Resources.iconapp
         iconapp.SizeMode = PictureBoxSizeMode.StretchImage
@@ -108,14 +107,14 @@ Public Class SettingsForm
     ''' the folder and report "not installed" because it is empty.
     ''' </summary>
     Private Sub cleaninstall_Click(sender As Object, e As EventArgs) Handles cleaninstall.Click
-        Dim SRCGameFolder As String = System.IO.Path.Combine(Application.StartupPath, "Game")
-        If Not IO.Directory.Exists(SRCGameFolder) Then
+        Dim gameFolderPath As String = System.IO.Path.Combine(Application.StartupPath, "Game")
+        If Not IO.Directory.Exists(gameFolderPath) Then
             MessageBox.Show("The game has not been installed yet", "Message", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Return
         End If
 
-        Dim Files As String() = IO.Directory.GetFiles(SRCGameFolder)
-        Dim Dirs As String() = IO.Directory.GetDirectories(SRCGameFolder)
+        Dim Files As String() = IO.Directory.GetFiles(gameFolderPath)
+        Dim Dirs As String() = IO.Directory.GetDirectories(gameFolderPath)
 
         ' An empty Game folder counts as not installed, the same as a missing one, so nothing is
         ' deleted.
@@ -144,14 +143,14 @@ Public Class SettingsForm
     ''' Only reports a missing or empty Game folder. When the game is present, this does nothing.
     ''' </summary>
     Private Sub repairgame_Click(sender As Object, e As EventArgs) Handles repairgame.Click
-        Dim src As String = System.IO.Path.Combine(Application.StartupPath, "Game")
-        If Not IO.Directory.Exists(src) Then
+        Dim gameFolderPath As String = System.IO.Path.Combine(Application.StartupPath, "Game")
+        If Not IO.Directory.Exists(gameFolderPath) Then
             MessageBox.Show("The game has not been installed yet.", "Message", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Return
         End If
 
-        Dim Files As String() = IO.Directory.GetFiles(src)
-        Dim Dirs As String() = IO.Directory.GetDirectories(src)
+        Dim Files As String() = IO.Directory.GetFiles(gameFolderPath)
+        Dim Dirs As String() = IO.Directory.GetDirectories(gameFolderPath)
 
         If Files.Length = 0 AndAlso Dirs.Length = 0 Then
             MessageBox.Show("The game has not been installed yet.", "Message", MessageBoxButtons.OK, MessageBoxIcon.Information)
