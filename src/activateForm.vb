@@ -5,7 +5,7 @@ Public Class activateForm
 
 
     Private CurrentLanguage As String = Lang.Language
-    Private oldPlaceholder As String
+    Private placeholderText As String
     Private baseColor As Color = Color.FromArgb(10, 15, 25)
     Public Sub ZmienJezykUI()
 
@@ -13,7 +13,7 @@ Public Class activateForm
         btncode.Text = Lang.T("btncode")
         lblactivate.Text = Lang.T("lblactivate")
         lblformat.Text = Lang.T("lblformat")
-        activebox.Text = oldPlaceholder
+        activebox.Text = placeholderText
         activebox.ForeColor = Drawing.Color.Gray
     End Sub
     Private Sub btn_MouseEnter(sender As Object, e As EventArgs) Handles btncheck.MouseEnter, btncode.MouseEnter
@@ -27,14 +27,14 @@ Public Class activateForm
         If btn Is btncode Then btn.BackColor = Color.FromArgb(60, 60, 60)
     End Sub
     Private Sub PlaceholderEnter(sender As Object, e As EventArgs)
-        If activebox.Text = oldPlaceholder Then
+        If activebox.Text = placeholderText Then
             activebox.Text = ""
             activebox.ForeColor = Color.White
         End If
     End Sub
     Private Sub PlaceholderLeave(sender As Object, e As EventArgs)
         If String.IsNullOrWhiteSpace(activebox.Text) Then
-            activebox.Text = oldPlaceholder
+            activebox.Text = placeholderText
             activebox.ForeColor = Color.Gray
         End If
     End Sub
@@ -67,8 +67,8 @@ Public Class activateForm
             .Text = "Get Code"
         End With
 
-        oldPlaceholder = "TalveZo Launcher Activation Code"
-        activebox.Text = "TalveZo Launcher Activation Code"
+        placeholderText = "TalveZo Launcher Activation Code"
+        activebox.Text = placeholderText
         activebox.ForeColor = Color.Gray
 
 
@@ -141,7 +141,7 @@ Public Class activateForm
     Private Async Sub btncheck_Click(sender As Object, e As EventArgs)
         Dim inputCode As String = activebox.Text.Trim()
 
-        If String.IsNullOrEmpty(inputCode) OrElse inputCode = "TalveZo Launcher Activation Code" Then
+        If String.IsNullOrEmpty(inputCode) OrElse inputCode = placeholderText Then
             MessageBox.Show("Please enter the activation code.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Return
         End If
